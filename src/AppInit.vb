@@ -113,6 +113,13 @@ Module AppInit
             NXDNMuteByRanCode = ""
             Dummy8 = ""
         End Sub
+
+        ''' <summary>
+        ''' A new record with the same values, so a pasted channel does not share its object with the copied one.
+        ''' </summary>
+        Public Function Copy() As FileMemoryChannel
+            Return CType(MemberwiseClone(), FileMemoryChannel)
+        End Function
     End Class
 
     ''' <summary>
@@ -256,4 +263,23 @@ Module AppInit
     Public SearchGroups() As TypeFileGroup
 
     Public RxType As String
+
+    ''' <summary>
+    ''' Rewrites an editor's file as the other editors save theirs: a timestamped .BAK copy of the file
+    ''' first, then the header with the date and time of the save, Row2, the record lines and RowEnd.
+    ''' </summary>
+    Public Sub WriteFileWithBackup(ByVal filePath As String, ByRef header As TypeFileHeader, ByVal records As List(Of String))
+        Dim OutFileLines As New List(Of String)
+        If My.Computer.FileSystem.FileExists(filePath) = True Then
+            Dim BackUpFile As String = filePath.Substring(0, filePath.LastIndexOf(".")) & " " & Format(Date.Now, "dd-MM-yyyy HH-mm") & ".BAK"
+            My.Computer.FileSystem.CopyFile(filePath, BackUpFile, True)
+        End If
+
+        header.DateTime = Format(Date.Now, "yyyy/MM/dd HH:mm:ss")
+        OutFileLines.Add(header.Title & "," & header.Type & "," & header.Device & "," & header.Firmware & "," & header.DateTime)
+        OutFileLines.Add(header.Row2)
+        OutFileLines.AddRange(records)
+        OutFileLines.Add(header.RowEnd)
+        File.WriteAllLines(filePath, OutFileLines)
+    End Sub
 End Module

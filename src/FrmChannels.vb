@@ -118,7 +118,7 @@ Public Class FrmChannels
                 CType(Grid.Item(5, j), DataGridViewComboBoxCell).Value = DecodeMode(modeStep)
 
                 'populate Bandwidth
-                csel = CType(Grid("colIFBand", j), DataGridViewComboBoxCell)
+                csel = CType(Grid("colIfBand", j), DataGridViewComboBoxCell)
                 iBanda = Convert.ToInt32(AppInit.Channels(I).IFBandWidth)
                 strSelModeAnalog = Grid(5, j).Value
                 If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
@@ -135,7 +135,7 @@ Public Class FrmChannels
                     CType(Grid.Item(6, j), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200KHz"}
                 End If
 
-                csel.Value = csel.Items(iBanda)
+                csel.Value = csel.DataSource(iBanda)
 
                 'populate color code
                 csel = CType(Grid("colCCode", j), DataGridViewComboBoxCell)
@@ -197,7 +197,7 @@ Public Class FrmChannels
         ' position it is pasted into.
         Dim bank As String = AppInit.Channels(indexStart).NumBank
         Dim ch As String = AppInit.Channels(indexStart).NumChannel
-        AppInit.Channels(indexStart) = recordCopied
+        AppInit.Channels(indexStart) = recordCopied.Copy()
         AppInit.Channels(indexStart).NumBank = bank
         AppInit.Channels(indexStart).NumChannel = ch
 
@@ -756,6 +756,10 @@ Public Class FrmChannels
         Me.Close()
     End Sub
 
+    Private Sub TsbAbout_Click(sender As Object, e As EventArgs) Handles tsbAbout.Click
+        frmAbout.Show()
+    End Sub
+
     Private Sub Grid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles Grid.CellBeginEdit
         'Save the current value to check with possible change
         If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
@@ -873,25 +877,25 @@ Public Class FrmChannels
 
         'populate Bandwidth
         If e.ColumnIndex = 5 Then
-            csel = CType(Grid("colIFBand", e.RowIndex), DataGridViewComboBoxCell)
+            csel = CType(Grid("colIfBand", e.RowIndex), DataGridViewComboBoxCell)
             iBanda = Convert.ToInt32(AppInit.Channels(e.RowIndex).IFBandWidth)
             strSelModeAnalog = Grid(e.ColumnIndex, e.RowIndex).Value
             If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
                     Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"200KHz", "100KHz", "30KHz", "15KHz", "6KHz"}
-                csel.Value = csel.Items(0)
+                csel.Value = csel.DataSource(0)
             End If
             If strSelModeAnalog = "AM" Then
                 csel.DataSource = New String() {"15KHz", "8KHz", "5.5KHz", "3.8KHz"}
-                csel.Value = csel.Items(0)
+                csel.Value = csel.DataSource(0)
             End If
             If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"1.8KHz", "1.6KHz"}
-                csel.Value = csel.Items(0)
+                csel.Value = csel.DataSource(0)
             End If
             If strSelModeAnalog = "CW" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200KHz"}
-                csel.Value = csel.Items(0)
+                csel.Value = csel.DataSource(0)
             End If
 
         End If

@@ -745,6 +745,10 @@ Public Class MainForm
 
     End Sub
 
+    Private Sub MnuExit_Click(sender As Object, e As EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+
     Private Sub MnuAbout_Click(sender As Object, e As EventArgs) Handles mnuAbout.Click
         ' Show is modeless, unlike the editors, so the main form stays usable while the About
         ' window is open.

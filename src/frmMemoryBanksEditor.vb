@@ -140,7 +140,7 @@ Public Class frmMemoryBanksEditor
 
         BanksFileHD.DateTime = Format(Date.Now, "yyyy/MM/dd HH:mm:ss")
         OutFileLines.Add(BanksFileHD.Title & "," & BanksFileHD.Type & "," & BanksFileHD.Device & "," & BanksFileHD.Firmware & "," & BanksFileHD.DateTime)
-        OutFileLines.Add(SearchBanksFileHD.Row2)
+        OutFileLines.Add(BanksFileHD.Row2)
 
         For n = 0 To Grid.Rows.Count - 1
             ' Names are written as exactly 12 characters in quotes. For example, "AIR" becomes
