@@ -550,13 +550,13 @@ Public Class FrmChannels
 
             Select Case sTemp(5)
                 Case "FM", "DMR", "Aut1", "DSTAR", "YAESU", "T-TC", "D-CR", "dPMR", "ALINCO", "P25", "T-DM"
-                    AppInit.Channels(y).IFBandWidth = lIFFM.IndexOf(CType(sTemp(6), String)) + 1
+                    AppInit.Channels(y).IFBandWidth = lIFFM.IndexOf(CType(sTemp(6), String))
                 Case "AM", "SAH", "SAL"
-                    AppInit.Channels(y).IFBandWidth = lIFAM.IndexOf(CType(sTemp(6), String)) + 1
+                    AppInit.Channels(y).IFBandWidth = lIFAM.IndexOf(CType(sTemp(6), String))
                 Case "LSB", "USB"
-                    AppInit.Channels(y).IFBandWidth = lIFSS.IndexOf(CType(sTemp(6), String)) + 1
+                    AppInit.Channels(y).IFBandWidth = lIFSS.IndexOf(CType(sTemp(6), String))
                 Case "CW"
-                    AppInit.Channels(y).IFBandWidth = lIFCW.IndexOf(CType(sTemp(6), String)) + 1
+                    AppInit.Channels(y).IFBandWidth = lIFCW.IndexOf(CType(sTemp(6), String))
             End Select
 
             AppInit.Channels(y).ToneSquelchFrequency = "00"
@@ -564,9 +564,9 @@ Public Class FrmChannels
             AppInit.Channels(y).DCSCode = "000"
             AppInit.Channels(y).ChannelRegisteredFlg = "1"
             AppInit.Channels(y).Dummy3 = "0"
-            AppInit.Channels(y).PassChannel = sTemp(9)
+            AppInit.Channels(y).PassChannel = Convert.ToInt32(CBool(sTemp(9)))
             AppInit.Channels(y).Dummy4 = "0"
-            AppInit.Channels(y).WriteProtect = sTemp(10)
+            AppInit.Channels(y).WriteProtect = Convert.ToInt32(CBool(sTemp(10)))
             AppInit.Channels(y).Dummy5 = "0"
             AppInit.Channels(y).MemoryTag = sTemp(3)
 
@@ -879,7 +879,7 @@ Public Class FrmChannels
         If e.ColumnIndex = 5 Then
             csel = CType(Grid("colIfBand", e.RowIndex), DataGridViewComboBoxCell)
             iBanda = Convert.ToInt32(AppInit.Channels(e.RowIndex).IFBandWidth)
-            strSelModeAnalog = Grid(e.ColumnIndex, e.RowIndex).Value
+            strSelModeAnalog = Grid(e.ColumnIndex, e.RowIndex).EditedFormattedValue
             If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
                     Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"200KHz", "100KHz", "30KHz", "15KHz", "6KHz"}
