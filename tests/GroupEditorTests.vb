@@ -40,4 +40,39 @@ Public Class GroupEditorTests
     Public Sub SearchGroupEditSavedAndShownOnReopen()
         EditSaveAndReopen(Of frmSearchGroupEditor)(Main.mnuSearchGroupEditor, "SRCHGRP.csv", "SG")
     End Sub
+
+    <Fact>
+    Public Sub SearchBankLimitsAndTagSavedAndShownOnReopen()
+        ReadFolder()
+        Dim before = System.IO.File.ReadAllLines(CardFile("SRCHBANK.csv"))
+        Dim shown As New List(Of String)
+        Dim alert As List(Of String) = Nothing
+        WhenShown(Of FrmSearchBanksEditor)(Sub(f)
+                                               shown.Add(f.lblFile.Text)
+                                               shown.Add(String.Join(",", f.Grid.Rows(1).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
+                                               TypeInto(f.Grid, 1, 0, "99.5")
+                                               alert = AnswerMessage()
+                                               TypeInto(f.Grid, 2, 0, "2000")
+                                               shown.Add(f.Grid(2, 0).Value)
+                                               TypeInto(f.Grid, 8, 0, "AIRPORT")
+                                               f.tsbSaveFile.PerformClick()
+                                               f.tsbExit.PerformClick()
+                                           End Sub)
+        Main.mnuSearchBankEditor.PerformClick()
+        WhenShown(Of FrmSearchBanksEditor)(Sub(f)
+                                               shown.Add(f.Grid(1, 0).Value & " " & f.Grid(8, 0).Value)
+                                               f.tsbExit.PerformClick()
+                                           End Sub)
+        Main.mnuSearchBankEditor.PerformClick()
+
+        Assert.Equal({Folder & "\SRCHBANK.csv", "01,0101.00000,0106.00000,012.50,0,1,000,3,SRCH 1", "0105.00000", "0099.50000 AIRPORT"}, shown)
+        Assert.Equal({"Error: Range correct from 0.1 KHz to 1300 MHz"}, alert)
+        Dim expected = before.Skip(1).ToArray()
+        expected(1) = expected(1).Replace("0100.00000", "0099.50000")
+        expected(2) = expected(2).Replace("""SRCH 0      """, """AIRPORT     """)
+        Dim after = System.IO.File.ReadAllLines(CardFile("SRCHBANK.csv"))
+        Assert.Equal(expected, after.Skip(1))
+        Assert.NotEqual(before(0), after(0))
+        Assert.Single(Directory.GetFiles(Folder, "SRCHBANK *.BAK"))
+    End Sub
 End Class
