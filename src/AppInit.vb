@@ -280,6 +280,6 @@ Module AppInit
         OutFileLines.Add(header.Row2)
         OutFileLines.AddRange(records)
         OutFileLines.Add(header.RowEnd)
-        File.WriteAllLines(filePath, OutFileLines)
+        File.WriteAllText(filePath, String.Join(vbCrLf, OutFileLines) & vbCrLf)
     End Sub
 End Module

@@ -408,7 +408,7 @@ Public Class FrmChannels
 
         ' The file is rewritten in full from AppInit.Channels, not from the grid. Edits reach the
         ' file only through the handlers that update Channels.
-        File.WriteAllLines(AppInit.ChannelFilePath, outputData)
+        File.WriteAllText(AppInit.ChannelFilePath, String.Join(vbCrLf, outputData) & vbCrLf)
     End Sub
 
     Private Sub TsbSaveFile_Click(sender As Object, e As EventArgs) Handles tsbSaveFile.Click
@@ -1042,7 +1042,7 @@ Public Class FrmChannels
 
         outputData.Add("MB9")
 
-        File.WriteAllLines(AppInit.BankFilePath, outputData)
+        File.WriteAllText(AppInit.BankFilePath, String.Join(vbCrLf, outputData) & vbCrLf)
 
         'Se devo aggiornare le Bank name dovete fare Clear e Poplate della combo Nome bank
         cmbBankName.Items.Clear()

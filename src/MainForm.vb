@@ -118,7 +118,7 @@ Public Class MainForm
                 ' this name, the converted content is added after it rather than replacing it.
                 Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(pathDest & "\" & fInfoSource.Name, True)
 
-                sw.WriteLine(lnOut)
+                sw.Write(lnOut & vbCrLf)
                 ' ReadToEnd continues right after the header line, so the body is copied verbatim,
                 ' including the quotes that the loaders strip.
                 sw.Write(fr.ReadToEnd())

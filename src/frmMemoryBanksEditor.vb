@@ -123,7 +123,7 @@ Public Class frmMemoryBanksEditor
 
         OutFileLines.Add(ChannelsFileHD.RowEnd)
 
-        File.WriteAllLines(ChannelFilePath, OutFileLines)
+        File.WriteAllText(ChannelFilePath, String.Join(vbCrLf, OutFileLines) & vbCrLf)
 
     End Sub
     Private Sub TsbSaveFile_Click(sender As Object, e As EventArgs) Handles tsbSaveFile.Click
@@ -159,7 +159,7 @@ Public Class frmMemoryBanksEditor
             OutFileLines.Add(OutString)
         Next
         OutFileLines.Add("MB9")
-        File.WriteAllLines(BankFilePath, OutFileLines)
+        File.WriteAllText(BankFilePath, String.Join(vbCrLf, OutFileLines) & vbCrLf)
     End Sub
     Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellEndEdit
         ' Column 0 is read-only, and only the name column is copied back to Banks.

@@ -20,6 +20,7 @@ Public Class BankEditorTests
 
         editor.tsbSaveFile.PerformClick()
         Assert.Equal({"MB0", "MB1,01,49,0,0,0,""MARINE      """, "MB1,00,49,0,0,0,""AIR         """, "MB9"}, System.IO.File.ReadAllLines(CardFile("MEMBANK.csv")).Skip(1))
+        Assert.DoesNotMatch("[^\r]\n", System.IO.File.ReadAllText(CardFile("MEMBANK.csv")) & System.IO.File.ReadAllText(CardFile("MEMCH.csv")))
         Dim channels = System.IO.File.ReadAllLines(CardFile("MEMCH.csv")).Where(Function(l) l.StartsWith("MC1")).ToList()
         Assert.StartsWith("MC1,01,00,0145.50000,", channels(0))
         Assert.StartsWith("MC1,00,00,0118.10000,", channels(50))

@@ -24,6 +24,7 @@ Public Class GroupEditorTests
         OpenEditor(Of T)(menu, Sub(f) shown.Add(f.Grid(1, 2).Value & " " & f.Grid(6, 2).Value))
 
         Assert.Equal({Folder & "\" & file, "3 02 1", "0x7F 05"}, shown)
+        Assert.DoesNotMatch("[^\r]\n", System.IO.File.ReadAllText(CardFile(file)))
         Dim after = System.IO.File.ReadAllLines(CardFile(file))
         Assert.Equal(before.Skip(1).Select(Function(l) l.Replace(row & "1,02,0x02,0x00,0x00,0x00,0x00,02", row & "1,02,0x7F,0x00,0x00,0x00,0x00,05")), after.Skip(1))
         Assert.Matches("^SD-BACKUP,.+,AR-DV10,1\.02,\d{4}/\d\d/\d\d \d\d:\d\d:\d\d$", after(0))
@@ -70,6 +71,7 @@ Public Class GroupEditorTests
         Dim expected = before.Skip(1).ToArray()
         expected(1) = expected(1).Replace("0100.00000", "0099.50000")
         expected(2) = expected(2).Replace("""SRCH 0      """, """AIRPORT     """)
+        Assert.DoesNotMatch("[^\r]\n", System.IO.File.ReadAllText(CardFile("SRCHBANK.csv")))
         Dim after = System.IO.File.ReadAllLines(CardFile("SRCHBANK.csv"))
         Assert.Equal(expected, after.Skip(1))
         Assert.NotEqual(before(0), after(0))

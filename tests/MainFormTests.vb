@@ -77,6 +77,7 @@ Public Class MainFormEditorMenuTests
             Dim source = System.IO.File.ReadAllLines(CardFile(name)), copy = System.IO.File.ReadAllLines(Path.Combine(dest, name))
             Assert.Equal(source(0).Replace("AR-DV10", "AR-DV1"), copy(0))
             Assert.Equal(source.Skip(1), copy.Skip(1))
+            Assert.DoesNotMatch("[^\r]\n", System.IO.File.ReadAllText(Path.Combine(dest, name)))
         Next
     End Sub
 
