@@ -35,7 +35,7 @@ Public Class FrmChannels
         dStep.Add("002.00", "2kHz")
         dStep.Add("005.00", "5kHz")
         dStep.Add("006.25", "6.25kHz")
-        dStep.Add("007.50", "7.50kHz")
+        dStep.Add("007.50", "7.5kHz")
         dStep.Add("008.33", "8.33kHz")
         dStep.Add("009.00", "9kHz")
         dStep.Add("010.00", "10kHz")
@@ -72,6 +72,7 @@ Public Class FrmChannels
         lDmrSlot.Add("2")
 
         'populate the combo bank name
+        cmbBankName.Items.Clear()
         cmbBankName.Items.Add("ALL")
         For Each Bank In ALL_PRISATRO_DV_Editor.AppInit.Banks
             cmbBankName.Items.Add(Bank.BankNum & " " & Bank.Name)
@@ -129,10 +130,10 @@ Public Class FrmChannels
                     csel.DataSource = New String() {"15KHz", "8KHz", "5.5KHz", "3.8KHz"}
                 End If
                 If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then
-                    CType(Grid.Item(6, j), DataGridViewComboBoxCell).DataSource = New String() {"1.6KHz", "1.8KHz"}
+                    CType(Grid.Item(6, j), DataGridViewComboBoxCell).DataSource = New String() {"2.6KHz", "1.8KHz"}
                 End If
                 If strSelModeAnalog = "CW" Then
-                    CType(Grid.Item(6, j), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200KHz"}
+                    CType(Grid.Item(6, j), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200Hz"}
                 End If
 
                 csel.Value = csel.DataSource(iBanda)
@@ -202,7 +203,7 @@ Public Class FrmChannels
         AppInit.Channels(indexStart).NumChannel = ch
 
         GridChannelPopulate(cmbBankName.SelectedIndex)
-        Grid.Rows(indexEnd).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(indexEnd).Cells(0)
 
     End Sub
 
@@ -271,7 +272,7 @@ Public Class FrmChannels
         AppInit.Channels(indexStart) = recordEmpty
 
         GridChannelPopulate(cmbBankName.SelectedIndex)
-        Grid.Rows(indexEnd).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(indexEnd).Cells(0)
 
     End Sub
 
@@ -309,7 +310,7 @@ Public Class FrmChannels
         GridChannelPopulate(cmbBankName.SelectedIndex)
         ' GridChannelPopulate clears and rebuilds every row, so the selection has to be set again
         ' afterwards.
-        Grid.Rows(indexEnd - 1).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(indexEnd - 1).Cells(0)
 
     End Sub
 
@@ -343,7 +344,7 @@ Public Class FrmChannels
         AppInit.Channels(indexStart).NumChannel = ch
 
         GridChannelPopulate(cmbBankName.SelectedIndex)
-        Grid.Rows(indexEnd + 1).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(indexEnd + 1).Cells(0)
 
     End Sub
 
@@ -477,7 +478,7 @@ Public Class FrmChannels
         AppInit.Channels(i).Dummy8 = "0"
 
         GridChannelPopulate(cmbBankName.SelectedIndex)
-        Grid.Rows(rowIndex).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(rowIndex).Cells(0)
 
     End Sub
     Private Sub MnuImportPrisatroCSV_Click(sender As Object, e As EventArgs) Handles mnuImportPrisatroCSV.Click
@@ -829,6 +830,9 @@ Public Class FrmChannels
                 AppInit.Channels(iChannel).DigitalModeEnable = chMode.Substring(0, 1)
                 AppInit.Channels(iChannel).AnalogReceiveMode = chMode.Substring(1, 1)
                 AppInit.Channels(iChannel).DigitalDecodeMode = chMode.Substring(2, 3)
+                ' Grid_CellValidated shows the first entry of the new mode's IF list, so the
+                ' channel takes that entry too.
+                AppInit.Channels(iChannel).IFBandWidth = "0"
             End If
 
             'IFBand
@@ -890,11 +894,11 @@ Public Class FrmChannels
                 csel.Value = csel.DataSource(0)
             End If
             If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then
-                CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"1.8KHz", "1.6KHz"}
+                CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"2.6KHz", "1.8KHz"}
                 csel.Value = csel.DataSource(0)
             End If
             If strSelModeAnalog = "CW" Then
-                CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200KHz"}
+                CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200Hz"}
                 csel.Value = csel.DataSource(0)
             End If
 
@@ -1033,10 +1037,8 @@ Public Class FrmChannels
                 Bank = Bank & Chr(13) & "           "
                 Bank = Chr(34) & Bank.Substring(0, 12) & Chr(34)
             End If
-            ' The padded, quoted form is stored back into Banks, so the combo refill below must
-            ' strip the quotes before display.
-            AppInit.Banks(bk).Name = Bank
-            newRow = AppInit.Banks(bk).RowName & "," & AppInit.Banks(bk).BankNum & "," & AppInit.Banks(bk).MaxChannel & "," & AppInit.Banks(bk).Dummy1 & "," & AppInit.Banks(bk).Dummy2 & "," & AppInit.Banks(bk).Dummy3 & "," & AppInit.Banks(bk).Name
+            ' Only the file line gets the padded, quoted form; Banks keeps the plain name.
+            newRow = AppInit.Banks(bk).RowName & "," & AppInit.Banks(bk).BankNum & "," & AppInit.Banks(bk).MaxChannel & "," & AppInit.Banks(bk).Dummy1 & "," & AppInit.Banks(bk).Dummy2 & "," & AppInit.Banks(bk).Dummy3 & "," & Bank
             outputData.Add(newRow)
         Next
 

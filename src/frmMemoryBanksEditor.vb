@@ -37,7 +37,7 @@ Public Class frmMemoryBanksEditor
         Banks(SelRow) = tmpBank
         Grid.Rows.Clear()
         PopulateGrid()
-        Grid.Rows(SelRow - 1).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(SelRow - 1).Cells(0)
     End Sub
     ''' <summary>
     ''' Mirror of the move up; the last row cannot move down.
@@ -54,12 +54,13 @@ Public Class frmMemoryBanksEditor
         Banks(SelRow) = tmpBank
         Grid.Rows.Clear()
         PopulateGrid()
-        Grid.Rows(SelRow + 1).Cells(0).Selected = True
+        Grid.CurrentCell = Grid.Rows(SelRow + 1).Cells(0)
     End Sub
     ''' <summary>
     ''' Groups channels by the grid's bank order, keeping their relative order within a bank.
     ''' Example: rows numbered 2, 0, 1 put bank 2's channels first, then 0, then 1, and the NUM
-    ''' column becomes 0, 1, 2. Only channels whose NumBank matches a listed bank are kept.
+    ''' column becomes 0, 1, 2, which each channel takes as its bank number ("00", "01", "02"). Only
+    ''' channels whose NumBank matches a listed bank are kept.
     ''' </summary>
     Private Sub OrderChannelsForBanks()
         Dim newBknChannels As New List(Of FileMemoryChannel)
@@ -67,7 +68,9 @@ Public Class frmMemoryBanksEditor
         For n = 0 To Grid.Rows.Count - 1
             For Each chnl In Channels
                 If chnl.NumBank = Grid.Rows(n).Cells(0).Value Then
-                    newBknChannels.Add(chnl)
+                    ' A copy takes the new number, so later rows still match on the old ones.
+                    newBknChannels.Add(chnl.Copy())
+                    newBknChannels(newBknChannels.Count - 1).NumBank = n.ToString("00")
                 End If
             Next
             ' Renumbering must follow the scan, which matches on the number as it was before this
@@ -153,8 +156,9 @@ Public Class frmMemoryBanksEditor
                 StrName = Grid.Item(1, n).Value.Trim + "            "
                 StrName = """" & StrName.Substring(0, 12) & """"
             End If
-            ' Banks(n).Name now holds the quoted, padded form.
+            ' Banks(n).Name now holds the quoted, padded form, and BankNum the row's new number.
             Banks(n).Name = StrName
+            Banks(n).BankNum = n.ToString("00")
             OutString = Banks(n).RowName & "," & Banks(n).BankNum & "," & Banks(n).MaxChannel & "," & Banks(n).Dummy1 & "," & Banks(n).Dummy2 & "," & Banks(n).Dummy3 & "," & Banks(n).Name
             OutFileLines.Add(OutString)
         Next
