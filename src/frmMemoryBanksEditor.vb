@@ -156,10 +156,9 @@ Public Class frmMemoryBanksEditor
                 StrName = Grid.Item(1, n).Value.Trim + "            "
                 StrName = """" & StrName.Substring(0, 12) & """"
             End If
-            ' Banks(n).Name now holds the quoted, padded form, and BankNum the row's new number.
-            Banks(n).Name = StrName
+            ' Only the file line gets the quoted, padded form; BankNum takes the row's new number.
             Banks(n).BankNum = n.ToString("00")
-            OutString = Banks(n).RowName & "," & Banks(n).BankNum & "," & Banks(n).MaxChannel & "," & Banks(n).Dummy1 & "," & Banks(n).Dummy2 & "," & Banks(n).Dummy3 & "," & Banks(n).Name
+            OutString = Banks(n).RowName & "," & Banks(n).BankNum & "," & Banks(n).MaxChannel & "," & Banks(n).Dummy1 & "," & Banks(n).Dummy2 & "," & Banks(n).Dummy3 & "," & StrName
             OutFileLines.Add(OutString)
         Next
         OutFileLines.Add("MB9")

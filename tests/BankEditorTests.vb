@@ -24,6 +24,12 @@ Public Class BankEditorTests
         Dim channels = System.IO.File.ReadAllLines(CardFile("MEMCH.csv")).Where(Function(l) l.StartsWith("MC1")).ToList()
         Assert.StartsWith("MC1,00,00,0145.50000,", channels(0))
         Assert.StartsWith("MC1,01,00,0118.10000,", channels(50))
+
+        ' A second move and Save in the same session writes the lines as the first one does.
+        editor.tsbDownRow.PerformClick()
+        editor.tsbSaveFile.PerformClick()
+        Assert.Equal({"MB1,00,49,0,0,0,""AIR         """, "MB1,01,49,0,0,0,""MARINE      """}, System.IO.File.ReadAllLines(CardFile("MEMBANK.csv")).Skip(2).Take(2))
+        Assert.StartsWith("MC1,00,00,0118.10000,", System.IO.File.ReadAllLines(CardFile("MEMCH.csv")).First(Function(l) l.StartsWith("MC1")))
         editor.tsbExit.PerformClick()
         Assert.False(editor.Visible)
     End Sub
