@@ -589,6 +589,7 @@ Public Class FrmChannels
             End If
 
         Next
+        sr.Close()
 
         ' Index 0 repopulates the ALL view, whatever bank is selected in the combo.
         GridChannelPopulate(0)
@@ -806,6 +807,8 @@ Public Class FrmChannels
 
             'TAG
             If e.ColumnIndex = 3 Then
+                ' A cleared cell holds no string, so it is kept as an empty one.
+                Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Convert.ToString(Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
                 If Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.Length > 12 Then
                     MessageBox.Show("Error: Maximum TAG length is 12", "Invalid Lenght!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.Substring(0, 12)
@@ -827,12 +830,12 @@ Public Class FrmChannels
             'Mode
             If e.ColumnIndex = 5 Then
                 chMode = EncodeMode(Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+                ' Grid_CellValidated shows the first entry of a new mode's IF list, so a channel
+                ' whose mode changes takes that entry too.
+                If chMode <> AppInit.Channels(iChannel).DigitalModeEnable & AppInit.Channels(iChannel).AnalogReceiveMode & AppInit.Channels(iChannel).DigitalDecodeMode Then AppInit.Channels(iChannel).IFBandWidth = "0"
                 AppInit.Channels(iChannel).DigitalModeEnable = chMode.Substring(0, 1)
                 AppInit.Channels(iChannel).AnalogReceiveMode = chMode.Substring(1, 1)
                 AppInit.Channels(iChannel).DigitalDecodeMode = chMode.Substring(2, 3)
-                ' Grid_CellValidated shows the first entry of the new mode's IF list, so the
-                ' channel takes that entry too.
-                AppInit.Channels(iChannel).IFBandWidth = "0"
             End If
 
             'IFBand
@@ -877,29 +880,32 @@ Public Class FrmChannels
     Private Sub Grid_CellValidated(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellValidated
         Dim csel As DataGridViewComboBoxCell
         Dim iBanda As Integer
-        Dim strSelModeAnalog As String
+        Dim strSelModeAnalog As String, iChannel As Integer
 
         'populate Bandwidth
         If e.ColumnIndex = 5 Then
             csel = CType(Grid("colIfBand", e.RowIndex), DataGridViewComboBoxCell)
-            iBanda = Convert.ToInt32(AppInit.Channels(e.RowIndex).IFBandWidth)
+            If cmbBankName.SelectedIndex = 0 Then iChannel = e.RowIndex Else iChannel = CInt(Grid.Rows(e.RowIndex).Cells(0).Value * 50 + e.RowIndex)
+            iBanda = Convert.ToInt32(AppInit.Channels(iChannel).IFBandWidth)
             strSelModeAnalog = Grid(e.ColumnIndex, e.RowIndex).EditedFormattedValue
+            ' The channel's own mode keeps its bandwidth; another mode starts at the list's first entry.
+            If EncodeMode(strSelModeAnalog) <> AppInit.Channels(iChannel).DigitalModeEnable & AppInit.Channels(iChannel).AnalogReceiveMode & AppInit.Channels(iChannel).DigitalDecodeMode Then iBanda = 0
             If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
                     Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"200KHz", "100KHz", "30KHz", "15KHz", "6KHz"}
-                csel.Value = csel.DataSource(0)
+                csel.Value = csel.DataSource(iBanda)
             End If
             If strSelModeAnalog = "AM" Then
                 csel.DataSource = New String() {"15KHz", "8KHz", "5.5KHz", "3.8KHz"}
-                csel.Value = csel.DataSource(0)
+                csel.Value = csel.DataSource(iBanda)
             End If
             If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"2.6KHz", "1.8KHz"}
-                csel.Value = csel.DataSource(0)
+                csel.Value = csel.DataSource(iBanda)
             End If
             If strSelModeAnalog = "CW" Then
                 CType(Grid.Item(6, e.RowIndex), DataGridViewComboBoxCell).DataSource = New String() {"500Hz", "200Hz"}
-                csel.Value = csel.DataSource(0)
+                csel.Value = csel.DataSource(iBanda)
             End If
 
         End If
@@ -1008,7 +1014,7 @@ Public Class FrmChannels
 
     Private Sub BtnSaveBankName_Click(sender As Object, e As EventArgs) Handles btnSaveBankName.Click
         Dim outputData As New List(Of String), newRow As String, Bank As String
-        Dim bankRegex As New Regex("reg")
+        Dim bankRegex As New Regex("\r")
 
         ' Combo index 0 is "ALL", which has no bank record. Any other index minus 1 is the
         ' position in Banks.

@@ -114,8 +114,9 @@ Public Class MainForm
                     lnOut = Replace(ln, "AR-DV1", "AR-DV10")
                 End If
 
-                ' The writer opens in append mode, so if the destination already holds a file with
-                ' this name, the converted content is added after it rather than replacing it.
+                ' A file with this name already in the destination is deleted first, so the writer,
+                ' which opens in append mode, starts a new file instead of adding to the old one.
+                File.Delete(pathDest & "\" & fInfoSource.Name)
                 Dim sw As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(pathDest & "\" & fInfoSource.Name, True)
 
                 sw.Write(lnOut & vbCrLf)
@@ -208,15 +209,21 @@ Public Class MainForm
         Dim DirInfo = New DirectoryInfo(CType(folderPath, String))
         Dim Files() As FileInfo = DirInfo.GetFiles()
 
-        ' The collections are rebuilt on every read, so a folder lacking one file type leaves that
-        ' collection empty instead of keeping the previous folder's data. The fixed arrays hold 11
-        ' scan groups (indexes 0 to 10), 41 search banks and 12 search groups. The loaders fill
-        ' them in file order, and one record row too many indexes past the end.
+        ' The collections and file paths are reset on every read, so a folder lacking one file type
+        ' leaves that collection empty and its path unset instead of keeping the previous folder's.
+        ' The fixed arrays hold 11 scan groups (indexes 0 to 10), 41 search banks and 12 search
+        ' groups. The loaders fill them in file order, and one record row too many indexes past the
+        ' end.
         Banks = New List(Of FileMemoryBank)
         Channels = New List(Of FileMemoryChannel)
         ScanGroups = New TypeFileGroup(10) {}
         SearchBanks = New FileSearchBank(40) {}
         SearchGroups = New TypeFileGroup(11) {}
+        ChannelFilePath = ""
+        BankFilePath = ""
+        ScanFilePath = ""
+        SearchBanksFilePath = ""
+        SearchGroupFilePath = ""
 
         For Each fInfo As FileInfo In Files
             If Path.GetExtension(fInfo.Name) = ".csv" Then
@@ -291,7 +298,7 @@ Public Class MainForm
         Dim ln As String
 
         readerFileChannels = New StreamReader(fileChannelsName, True)
-        Dim regex = New Regex("reg")
+        Dim regex = New Regex("\r")
         flMemoryChannel.Clear()
         Channels.Clear()
 

@@ -172,6 +172,8 @@ Public Class frmMemoryBanksEditor
         End If
 
         If (e.ColumnIndex = 1) Then
+            ' A cleared cell holds no string, so it is kept as an empty one.
+            Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Convert.ToString(Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
             If Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.Length > 12 Then
                 MessageBox.Show("Error: Maximum TAG length is 12", "Invalid Lenght!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.Substring(0, 12)

@@ -69,8 +69,11 @@ Public Class MainFormEditorMenuTests
         ReadFolder()
         Dim dest = Path.Combine(Folder, "out")
         Directory.CreateDirectory(dest)
-        AnswerDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = dest)
-        Main.mnuExportPrisatroDV1.PerformClick()
+        ' Exporting twice into the same folder leaves one copy of each file.
+        For export = 1 To 2
+            AnswerDialog(Of FolderBrowserDialog)(Sub(d) d.SelectedPath = dest)
+            Main.mnuExportPrisatroDV1.PerformClick()
+        Next
         Dim names = Directory.GetFiles(Folder, "*.csv").Select(Function(f) Path.GetFileName(f)).ToList()
         Assert.Equal(5, names.Count)
         For Each name In names
@@ -103,5 +106,16 @@ Public Class MainFormEditorMenuTests
         Next
         Assert.Equal({"FrmChannels", "frmMemoryBanksEditor", "FrmScanGroupEditor", "FrmSearchBanksEditor", "frmSearchGroupEditor"}, opened)
         Assert.Equal("SD-BACKUP  SCAN GRP  AR-DV10  1.02  2025/01/01 00:00:00", Main.lblScanGroupInfo.Text)
+
+        ' A folder read without a channel file leaves none to edit, not the one read before.
+        System.IO.File.Delete(CardFile("MEMCH.csv"))
+        ReadFolder()
+        opened.Clear()
+        WhenShown(Function(f) f IsNot Main, Sub(f)
+                                   opened.Add(f.GetType().Name)
+                                   f.Close()
+                               End Sub)
+        Main.mnuChannelsEditor.PerformClick()
+        Assert.Equal({"MessageBoxForm"}, opened)
     End Sub
 End Class
