@@ -572,7 +572,7 @@ Public Class FrmChannels
             AppInit.Channels(y).MemoryTag = sTemp(3)
 
             AppInit.Channels(y).RowNameMc3 = "MC3"
-            AppInit.Channels(y).DMRColorCode = "00"
+            AppInit.Channels(y).DMRColorCode = sTemp(7)
             AppInit.Channels(y).DMRMuteByColorCode = "0"
             AppInit.Channels(y).TTCSlotNumber = "0"
             AppInit.Channels(y).APCOP25NACCode = "0x000"

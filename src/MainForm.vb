@@ -500,7 +500,7 @@ Public Class MainForm
         Dim tagName As String
 
         readerFileSearchBanks = New StreamReader(fileSearchBanks, True)
-        Dim regex = New Regex("reg")
+        Dim regex = New Regex("\r")
 
 
         While readerFileSearchBanks.Peek <> -1
