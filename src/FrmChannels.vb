@@ -7,7 +7,6 @@ Public Class FrmChannels
     Dim dStep As New Dictionary(Of String, String)          'Simple lenght List, only for the control of the format result column STEP
     Dim lIFFM As New List(Of String)()
     Dim lIFAM As New List(Of String)()
-    Dim lIFSA As New List(Of String)()
     Dim lIFSS As New List(Of String)()
     Dim lIFCW As New List(Of String)()
     Dim lDmrSlot As New List(Of String)
@@ -773,7 +772,7 @@ Public Class FrmChannels
     End Sub
 
     Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellEndEdit
-        Dim chMode As String, iBandWith As Integer = Nothing, strMode As String, iChannel As Integer
+        Dim chMode As String, iBandWith As Integer, strMode As String, iChannel As Integer
         Dim frequencyCheck As Double, key As String
         Dim strSelModeAnalog As String
 
@@ -1006,7 +1005,6 @@ Public Class FrmChannels
         dStep.Clear()
         lIFFM.Clear()
         lIFAM.Clear()
-        lIFSA.Clear()
         lIFSS.Clear()
         lIFCW.Clear()
         lDmrSlot.Clear()
@@ -1068,7 +1066,6 @@ Public Class FrmChannels
     End Sub
 
     Private Sub MnuClearPassChannels_Click(sender As Object, e As EventArgs) Handles MnuClearPassChannels.Click
-        Dim outputData As New List(Of String)
         Dim indexEnd As Integer, iChannel As Integer, startBank As Integer
 
         indexEnd = Grid.CurrentRow.Index
@@ -1089,7 +1086,6 @@ Public Class FrmChannels
     End Sub
 
     Private Sub MnuClearProtectChannels_Click(sender As Object, e As EventArgs) Handles MnuClearProtectChannels.Click
-        Dim outputData As New List(Of String)
         Dim indexEnd As Integer, iChannel As Integer, startBank As Integer
 
         indexEnd = Grid.CurrentRow.Index

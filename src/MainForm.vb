@@ -363,11 +363,9 @@ Public Class MainForm
         Dim lineSplit() As String
         Dim line As String
         Dim fb As FileMemoryBank
-        Dim name As String
         Dim readerFile As StreamReader
 
         readerFile = New StreamReader(fileBanksName, True)
-        Dim regex = New Regex("reg")
 
 
         While readerFile.Peek <> -1
@@ -406,8 +404,7 @@ Public Class MainForm
                 fb.Dummy2 = lineSplit(4)
                 fb.Dummy3 = lineSplit(5)
                 ' The bank name is stored without its surrounding quotes.
-                name = Replace(lineSplit(6), """", "")
-                fb.Name = name
+                fb.Name = Replace(lineSplit(6), """", "")
                 ' Only MB1 rows become bank entries. A new fb is created for every line, but the
                 ' one built for any other row is discarded.
                 Banks.Add(fb)
@@ -496,7 +493,6 @@ Public Class MainForm
         Dim lineSplit() As String
         Dim readerFileSearchBanks As StreamReader
         Dim numBank As Integer = 0
-        Dim sb As FileMemoryBank
         Dim tagName As String
 
         readerFileSearchBanks = New StreamReader(fileSearchBanks, True)
@@ -504,7 +500,6 @@ Public Class MainForm
 
 
         While readerFileSearchBanks.Peek <> -1
-            sb = New FileMemoryBank
             line = readerFileSearchBanks.ReadLine
 
             ' If it's header file
@@ -672,7 +667,6 @@ Public Class MainForm
     Private Sub MemoryChannelsParse()
         Dim lnSplit() As String
         Dim fmc As FileMemoryChannel
-        Dim arrayRI As Integer = 0
 
         ' Starts at 2 to skip the header and MC0 lines and steps over MC1/MC2/MC3 triplets. With
         ' one channel the list holds 6 lines (header, MC0, MC1, MC2, MC3, MC9), so Count - 2 = 4
@@ -745,7 +739,6 @@ Public Class MainForm
 
             ' Channels ends up with one entry per MC1/MC2/MC3 triplet, in file order.
             Channels.Add(fmc)
-            arrayRI += 1
 
         Next
 
