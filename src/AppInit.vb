@@ -231,11 +231,11 @@ Module AppInit
     Public Const CHAR_DELIMITER As String = ","
     Public Const VERSION As String = "3.0.0"
 
-    Public AppVersion As Object = "5.1.0"
+    Public AppVersion As String = "5.1.0"
     ''' <summary>
     ''' Folder of the running executable, not the current working directory.
     ''' </summary>
-    Public AppPath As Object = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
+    Public AppPath As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
     ''' <summary>
     ''' All of these stay Nothing until they are assigned.

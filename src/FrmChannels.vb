@@ -73,7 +73,7 @@ Public Class FrmChannels
         'populate the combo bank name
         cmbBankName.Items.Clear()
         cmbBankName.Items.Add("ALL")
-        For Each Bank In ALL_PRISATRO_DV_Editor.AppInit.Banks
+        For Each Bank In AppInit.Banks
             cmbBankName.Items.Add(Bank.BankNum & " " & Bank.Name)
         Next
         cmbBankName.SelectedIndex = 0
@@ -115,7 +115,7 @@ Public Class FrmChannels
                 ' characters choose the mode, e.g. "0" & "1" & "000" & "3" gives "01000", which is
                 ' AM.
                 modeStep = AppInit.Channels(I).DigitalModeEnable & AppInit.Channels(I).AnalogReceiveMode & AppInit.Channels(I).DigitalDecodeMode & AppInit.Channels(I).IFBandWidth
-                CType(Grid.Item(5, j), DataGridViewComboBoxCell).Value = DecodeMode(modeStep)
+                Grid.Item(5, j).Value = DecodeMode(modeStep)
 
                 'populate Bandwidth
                 csel = CType(Grid("colIfBand", j), DataGridViewComboBoxCell)
@@ -390,7 +390,7 @@ Public Class FrmChannels
             ' to 12 and quoted. For example "ABC" becomes "ABC", CR and 8 spaces. Tags of 12 or
             ' more are only trimmed, and the grid already caps edits at 12.
             If AppInit.Channels(i).MemoryTag.Length < 12 Then
-                strTemp = (Trim(AppInit.Channels(i).MemoryTag) & Chr(13)).PadRight(12)
+                strTemp = (Trim(AppInit.Channels(i).MemoryTag) & vbCr).PadRight(12)
             Else
                 strTemp = Trim(AppInit.Channels(i).MemoryTag)
             End If
@@ -536,7 +536,7 @@ Public Class FrmChannels
             AppInit.Channels(y).RowNameMc2 = "MC2"
             AppInit.Channels(y).AutoNotch = "0"
             AppInit.Channels(y).NoiseRedirection = "0"
-            AppInit.Channels(y).DMRSlotSelection = lDmrSlot.IndexOf(CType(sTemp(8), String)) 'DecodeDmrSlot is the same of PRISATRO so no translate
+            AppInit.Channels(y).DMRSlotSelection = lDmrSlot.IndexOf(sTemp(8)) 'DecodeDmrSlot is the same of PRISATRO so no translate
             AppInit.Channels(y).SquelchType = "0"
 
             'working to decode Mode
@@ -550,13 +550,13 @@ Public Class FrmChannels
 
             Select Case sTemp(5)
                 Case "FM", "DMR", "Aut1", "DSTAR", "YAESU", "T-TC", "D-CR", "dPMR", "ALINCO", "P25", "T-DM"
-                    AppInit.Channels(y).IFBandWidth = lIFFM.IndexOf(CType(sTemp(6), String))
+                    AppInit.Channels(y).IFBandWidth = lIFFM.IndexOf(sTemp(6))
                 Case "AM", "SAH", "SAL"
-                    AppInit.Channels(y).IFBandWidth = lIFAM.IndexOf(CType(sTemp(6), String))
+                    AppInit.Channels(y).IFBandWidth = lIFAM.IndexOf(sTemp(6))
                 Case "LSB", "USB"
-                    AppInit.Channels(y).IFBandWidth = lIFSS.IndexOf(CType(sTemp(6), String))
+                    AppInit.Channels(y).IFBandWidth = lIFSS.IndexOf(sTemp(6))
                 Case "CW"
-                    AppInit.Channels(y).IFBandWidth = lIFCW.IndexOf(CType(sTemp(6), String))
+                    AppInit.Channels(y).IFBandWidth = lIFCW.IndexOf(sTemp(6))
             End Select
 
             AppInit.Channels(y).ToneSquelchFrequency = "00"
@@ -844,10 +844,10 @@ Public Class FrmChannels
                 ' iBandWith is the position of the chosen text in the list for the current mode,
                 ' and is -1 when the text is not in that list.
                 If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
-                    Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then iBandWith = lIFFM.IndexOf(CType(strMode, String))
-                If strSelModeAnalog = "AM" Then iBandWith = lIFAM.IndexOf(CType(strMode, String))
-                If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then iBandWith = lIFSS.IndexOf(CType(strMode, String))
-                If strSelModeAnalog = "CW" Then iBandWith = lIFCW.IndexOf(CType(strMode, String))
+                    Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then iBandWith = lIFFM.IndexOf(strMode)
+                If strSelModeAnalog = "AM" Then iBandWith = lIFAM.IndexOf(strMode)
+                If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then iBandWith = lIFSS.IndexOf(strMode)
+                If strSelModeAnalog = "CW" Then iBandWith = lIFCW.IndexOf(strMode)
 
                 AppInit.Channels(iChannel).IFBandWidth = iBandWith
             End If
@@ -1038,7 +1038,7 @@ Public Class FrmChannels
             If Bank.Length > 12 Then
                 Bank = Bank.Substring(0, 12)
             ElseIf Bank.Length < 12 Then
-                Bank = Bank & Chr(13) & "           "
+                Bank = Bank & vbCr & "           "
                 Bank = Chr(34) & Bank.Substring(0, 12) & Chr(34)
             End If
             ' Only the file line gets the padded, quoted form; Banks keeps the plain name.
@@ -1054,10 +1054,10 @@ Public Class FrmChannels
         cmbBankName.Items.Clear()
 
         cmbBankName.Items.Add("ALL")
-        For Each BankName In ALL_PRISATRO_DV_Editor.AppInit.Banks
+        For Each BankName In AppInit.Banks
             If BankName.Name <> "" Then
                 Name = Replace(BankName.Name, Chr(34), "")
-                Name = bankRegex.Replace(Name, Chr(13), 1)
+                Name = bankRegex.Replace(Name, vbCr, 1)
                 cmbBankName.Items.Add(BankName.BankNum & " " & Name)
             End If
         Next

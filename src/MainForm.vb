@@ -203,10 +203,10 @@ Public Class MainForm
     ''' layout being Title, Type, Device, Firmware, DateTime. Each header needs at least five
     ''' comma-separated fields. An empty file makes ReadLine return Nothing and the Split throw.
     ''' </summary>
-    Private Sub ReadHeaderFile(ByVal folderPath As Object)
+    Private Sub ReadHeaderFile(ByVal folderPath As String)
         Dim lineSplit() As String
         'Read the files in the path
-        Dim DirInfo = New DirectoryInfo(CType(folderPath, String))
+        Dim DirInfo = New DirectoryInfo(folderPath)
         Dim Files() As FileInfo = DirInfo.GetFiles()
 
         ' The collections and file paths are reset on every read, so a folder lacking one file type
