@@ -89,18 +89,18 @@ Public Class FrmChannels
     End Sub
 
     Private Sub GridChannelPopulate(numBank As Integer)
-        Dim iBanda As Integer, I As Integer, j As Integer, modeStep As String, strSelModeAnalog As String
+        Dim iBanda As Integer, I As Integer, j As Integer, modeKey As String, strSelModeAnalog As String
         Dim csel As DataGridViewComboBoxCell
-        Dim selectedMode As Integer = numBank
+        Dim selectedBank As Integer = numBank
 
         'reset
-        If numBank > 0 Then selectedMode -= 1
+        If numBank > 0 Then selectedBank -= 1
         Grid.Rows.Clear()
 
         I = 0
         j = 0
         Do Until I = AppInit.Channels.Count
-            If numBank = 0 Or selectedMode = CInt(AppInit.Channels(I).NumBank) Then
+            If numBank = 0 Or selectedBank = CInt(AppInit.Channels(I).NumBank) Then
                 Grid.Rows.Add()
 
                 Grid.Item(0, j).Value = AppInit.Channels(I).NumBank
@@ -114,8 +114,8 @@ Public Class FrmChannels
                 ' (1) + DigitalDecodeMode (3), followed by IFBandWidth. Only the first five
                 ' characters choose the mode, e.g. "0" & "1" & "000" & "3" gives "01000", which is
                 ' AM.
-                modeStep = AppInit.Channels(I).DigitalModeEnable & AppInit.Channels(I).AnalogReceiveMode & AppInit.Channels(I).DigitalDecodeMode & AppInit.Channels(I).IFBandWidth
-                Grid.Item(5, j).Value = DecodeMode(modeStep)
+                modeKey = AppInit.Channels(I).DigitalModeEnable & AppInit.Channels(I).AnalogReceiveMode & AppInit.Channels(I).DigitalDecodeMode & AppInit.Channels(I).IFBandWidth
+                Grid.Item(5, j).Value = DecodeMode(modeKey)
 
                 'populate Bandwidth
                 csel = CType(Grid("colIfBand", j), DataGridViewComboBoxCell)
@@ -230,7 +230,7 @@ Public Class FrmChannels
         recordEmpty.Dummy1 = "+00000"
         recordEmpty.CwPitch = "0800"
         recordEmpty.VoiceDescramblerFrequency = "3500"
-        recordEmpty.DCREnqryptionCode = "00000"
+        recordEmpty.DCREncryptionCode = "00000"
         recordEmpty.VoiceSquelch = "0"
         recordEmpty.SelectSquelch = "2"
         recordEmpty.AGC = "0"
@@ -238,7 +238,7 @@ Public Class FrmChannels
 
         recordEmpty.RowNameMc2 = AppInit.Channels(indexStart).RowNameMc2
         recordEmpty.AutoNotch = "0"
-        recordEmpty.NoiseRedirection = "0"
+        recordEmpty.NoiseReduction = "0"
         recordEmpty.DMRSlotSelection = "2"
         recordEmpty.SquelchType = "0"
         recordEmpty.DigitalDataOutput = "1"
@@ -370,14 +370,14 @@ Public Class FrmChannels
         For i = 0 To AppInit.Channels.Count - 1
 
             newRow = AppInit.Channels(i).RowNameMc1 & "," & AppInit.Channels(i).NumBank & "," & AppInit.Channels(i).NumChannel & "," & AppInit.Channels(i).FrequencyRx & "," & AppInit.Channels(i).FrequencyStep & "," & AppInit.Channels(i).Offset & "," &
-                AppInit.Channels(i).Adjust & "," & AppInit.Channels(i).Dummy1 & "," & AppInit.Channels(i).CwPitch & "," & AppInit.Channels(i).VoiceDescramblerFrequency & "," & AppInit.Channels(i).DCREnqryptionCode & "," & AppInit.Channels(i).VoiceSquelch & "," &
+                AppInit.Channels(i).Adjust & "," & AppInit.Channels(i).Dummy1 & "," & AppInit.Channels(i).CwPitch & "," & AppInit.Channels(i).VoiceDescramblerFrequency & "," & AppInit.Channels(i).DCREncryptionCode & "," & AppInit.Channels(i).VoiceSquelch & "," &
                 AppInit.Channels(i).SelectSquelch & "," & AppInit.Channels(i).AGC & "," & AppInit.Channels(i).Dummy2
             outputData.Add(newRow)
 
             'manages a bug in the original Aof/prisatro software if you read and save a channel file the original software doesn't read it
             If AppInit.Channels(i).IFBandWidth = 2 Then AppInit.Channels(i).IFBandWidth = 3
 
-            newRow = AppInit.Channels(i).RowNameMc2 & "," & AppInit.Channels(i).AutoNotch & "," & AppInit.Channels(i).NoiseRedirection & "," & AppInit.Channels(i).DMRSlotSelection & "," & AppInit.Channels(i).SquelchType & "," &
+            newRow = AppInit.Channels(i).RowNameMc2 & "," & AppInit.Channels(i).AutoNotch & "," & AppInit.Channels(i).NoiseReduction & "," & AppInit.Channels(i).DMRSlotSelection & "," & AppInit.Channels(i).SquelchType & "," &
                 AppInit.Channels(i).DigitalDataOutput & "," & AppInit.Channels(i).DigitalModeEnable & "," & AppInit.Channels(i).AnalogReceiveMode & "," & AppInit.Channels(i).DigitalDecodeMode & "," & AppInit.Channels(i).IFBandWidth & "," &
                 AppInit.Channels(i).ToneSquelchFrequency & "," & AppInit.Channels(i).VoiceDescrambler & "," & AppInit.Channels(i).DCSCode & ","
 
@@ -441,14 +441,14 @@ Public Class FrmChannels
         AppInit.Channels(i).Dummy1 = "+00000"
         AppInit.Channels(i).CwPitch = "0800"
         AppInit.Channels(i).VoiceDescramblerFrequency = "3500"
-        AppInit.Channels(i).DCREnqryptionCode = "00000"
+        AppInit.Channels(i).DCREncryptionCode = "00000"
         AppInit.Channels(i).VoiceSquelch = "0"
         AppInit.Channels(i).SelectSquelch = "2"
         AppInit.Channels(i).AGC = "0"
         AppInit.Channels(i).Dummy2 = "0x0000"
         AppInit.Channels(i).RowNameMc2 = "MC2"
         AppInit.Channels(i).AutoNotch = "0"
-        AppInit.Channels(i).NoiseRedirection = "0"
+        AppInit.Channels(i).NoiseReduction = "0"
         AppInit.Channels(i).DMRSlotSelection = "0"
         AppInit.Channels(i).SquelchType = "0"
         AppInit.Channels(i).DigitalDataOutput = "1"
@@ -528,14 +528,14 @@ Public Class FrmChannels
             AppInit.Channels(y).Dummy1 = "+00000"
             AppInit.Channels(y).CwPitch = "0800"
             AppInit.Channels(y).VoiceDescramblerFrequency = "3500"
-            AppInit.Channels(y).DCREnqryptionCode = "00000"
+            AppInit.Channels(y).DCREncryptionCode = "00000"
             AppInit.Channels(y).VoiceSquelch = "0"
             AppInit.Channels(y).SelectSquelch = "2"
             AppInit.Channels(y).AGC = "0"
             AppInit.Channels(y).Dummy2 = "0x0000"
             AppInit.Channels(y).RowNameMc2 = "MC2"
             AppInit.Channels(y).AutoNotch = "0"
-            AppInit.Channels(y).NoiseRedirection = "0"
+            AppInit.Channels(y).NoiseReduction = "0"
             AppInit.Channels(y).DMRSlotSelection = lDmrSlot.IndexOf(sTemp(8)) 'DecodeDmrSlot is the same of PRISATRO so no translate
             AppInit.Channels(y).SquelchType = "0"
 
@@ -772,7 +772,7 @@ Public Class FrmChannels
     End Sub
 
     Private Sub Grid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles Grid.CellEndEdit
-        Dim chMode As String, iBandWith As Integer, strMode As String, iChannel As Integer
+        Dim chMode As String, iBandWith As Integer, strIFBand As String, iChannel As Integer
         Dim frequencyCheck As Double, key As String
         Dim strSelModeAnalog As String
 
@@ -839,15 +839,15 @@ Public Class FrmChannels
 
             'IFBand
             If e.ColumnIndex = 6 Then
-                strMode = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+                strIFBand = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
                 strSelModeAnalog = Grid.Rows(e.RowIndex).Cells(5).Value
                 ' iBandWith is the position of the chosen text in the list for the current mode,
                 ' and is -1 when the text is not in that list.
                 If strSelModeAnalog = "FM" Or strSelModeAnalog = "DMR" Or strSelModeAnalog = "Aut1" Or strSelModeAnalog = "DSTAR" Or strSelModeAnalog = "YAESU" Or strSelModeAnalog = "T-TC" _
-                    Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then iBandWith = lIFFM.IndexOf(strMode)
-                If strSelModeAnalog = "AM" Then iBandWith = lIFAM.IndexOf(strMode)
-                If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then iBandWith = lIFSS.IndexOf(strMode)
-                If strSelModeAnalog = "CW" Then iBandWith = lIFCW.IndexOf(strMode)
+                    Or strSelModeAnalog = "D-CR" Or strSelModeAnalog = "dPMR" Or strSelModeAnalog = "ALINCO" Or strSelModeAnalog = "P25" Or strSelModeAnalog = "T-DM" Then iBandWith = lIFFM.IndexOf(strIFBand)
+                If strSelModeAnalog = "AM" Then iBandWith = lIFAM.IndexOf(strIFBand)
+                If strSelModeAnalog = "LSB" Or strSelModeAnalog = "USB" Then iBandWith = lIFSS.IndexOf(strIFBand)
+                If strSelModeAnalog = "CW" Then iBandWith = lIFCW.IndexOf(strIFBand)
 
                 AppInit.Channels(iChannel).IFBandWidth = iBandWith
             End If

@@ -692,7 +692,7 @@ Public Class MainForm
             fmc.Dummy1 = lnSplit(7)
             fmc.CwPitch = lnSplit(8)
             fmc.VoiceDescramblerFrequency = lnSplit(9)
-            fmc.DCREnqryptionCode = lnSplit(10)
+            fmc.DCREncryptionCode = lnSplit(10)
             fmc.VoiceSquelch = lnSplit(11)
             fmc.SelectSquelch = lnSplit(12)
             fmc.AGC = lnSplit(13)
@@ -702,7 +702,7 @@ Public Class MainForm
 
             fmc.RowNameMc2 = lnSplit(0)
             fmc.AutoNotch = lnSplit(1)
-            fmc.NoiseRedirection = lnSplit(2)
+            fmc.NoiseReduction = lnSplit(2)
             fmc.DMRSlotSelection = lnSplit(3)
             fmc.SquelchType = lnSplit(4)
             fmc.DigitalDataOutput = lnSplit(5)

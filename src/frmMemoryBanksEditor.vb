@@ -63,21 +63,21 @@ Public Class frmMemoryBanksEditor
     ''' channels whose NumBank matches a listed bank are kept.
     ''' </summary>
     Private Sub OrderChannelsForBanks()
-        Dim newBknChannels As New List(Of FileMemoryChannel)
+        Dim newBankChannels As New List(Of FileMemoryChannel)
 
         For n = 0 To Grid.Rows.Count - 1
             For Each chnl In Channels
                 If chnl.NumBank = Grid.Rows(n).Cells(0).Value Then
                     ' A copy takes the new number, so later rows still match on the old ones.
-                    newBknChannels.Add(chnl.Copy())
-                    newBknChannels(newBknChannels.Count - 1).NumBank = n.ToString("00")
+                    newBankChannels.Add(chnl.Copy())
+                    newBankChannels(newBankChannels.Count - 1).NumBank = n.ToString("00")
                 End If
             Next
             ' Renumbering must follow the scan, which matches on the number as it was before this
             ' row was renumbered.
             Grid.Rows(n).Cells(0).Value = n
         Next
-        Channels = newBknChannels
+        Channels = newBankChannels
         WriteFileChannels()
     End Sub
     Private Sub WriteFileChannels()
@@ -96,10 +96,10 @@ Public Class frmMemoryBanksEditor
 
         For n = 0 To Channels.Count - 1
             ' Each channel is written as three lines, with fields in this fixed order.
-            OutString = Channels(n).RowNameMc1 & "," & Channels(n).NumBank & "," & Channels(n).NumChannel & "," & Channels(n).FrequencyRx & "," & Channels(n).FrequencyStep & "," & Channels(n).Offset & "," & Channels(n).Adjust & "," & Channels(n).Dummy1 & "," & Channels(n).CwPitch & "," & Channels(n).VoiceDescramblerFrequency & "," & Channels(n).DCREnqryptionCode & "," & Channels(n).VoiceSquelch & "," & Channels(n).SelectSquelch & "," & Channels(n).AGC & "," & Channels(n).Dummy2
+            OutString = Channels(n).RowNameMc1 & "," & Channels(n).NumBank & "," & Channels(n).NumChannel & "," & Channels(n).FrequencyRx & "," & Channels(n).FrequencyStep & "," & Channels(n).Offset & "," & Channels(n).Adjust & "," & Channels(n).Dummy1 & "," & Channels(n).CwPitch & "," & Channels(n).VoiceDescramblerFrequency & "," & Channels(n).DCREncryptionCode & "," & Channels(n).VoiceSquelch & "," & Channels(n).SelectSquelch & "," & Channels(n).AGC & "," & Channels(n).Dummy2
             OutFileLines.Add(OutString)
 
-            OutString = Channels(n).RowNameMc2 & "," & Channels(n).AutoNotch & "," & Channels(n).NoiseRedirection & "," & Channels(n).DMRSlotSelection _
+            OutString = Channels(n).RowNameMc2 & "," & Channels(n).AutoNotch & "," & Channels(n).NoiseReduction & "," & Channels(n).DMRSlotSelection _
                     & "," & Channels(n).SquelchType & "," & Channels(n).DigitalDataOutput & "," & Channels(n).DigitalModeEnable _
                     & "," & Channels(n).AnalogReceiveMode & "," & Channels(n).DigitalDecodeMode & "," & Channels(n).IFBandWidth _
                     & "," & Channels(n).ToneSquelchFrequency & "," & Channels(n).VoiceDescrambler & "," & Channels(n).DCSCode _
