@@ -265,8 +265,9 @@ Module AppInit
     Public RxType As String
 
     ''' <summary>
-    ''' Rewrites an editor's file as the other editors save theirs: a timestamped .BAK copy of the file
-    ''' first, then the header with the date and time of the save, Row2, the record lines and RowEnd.
+    ''' Rewrites an editor's file: first a copy named after the path without its extension plus
+    ''' " dd-MM-yyyy HH-mm.BAK" (a second save within the same minute overwrites it, and the path
+    ''' needs a dot), then the header with the date and time of the save, Row2, the records and RowEnd.
     ''' </summary>
     Public Sub WriteFileWithBackup(ByVal filePath As String, ByRef header As TypeFileHeader, ByVal records As List(Of String))
         Dim OutFileLines As New List(Of String)

@@ -350,22 +350,10 @@ Public Class FrmChannels
     Private Sub BtnSaveChannels_Click(sender As Object, e As EventArgs) Handles btnSaveChannels.Click
 
         Dim newRow As String, outputData As New List(Of String), strTemp As String
-        Dim tempFileName As String
         Dim i As Integer
 
-        'make a copy of file
-        If My.Computer.FileSystem.FileExists(AppInit.ChannelFilePath) Then
-            ' The backup name is the path without its extension plus " dd-MM-yyyy HH-mm.BAK". A
-            ' second save within the same minute overwrites that minute's backup.
-            tempFileName = AppInit.ChannelFilePath.Substring(0, AppInit.ChannelFilePath.LastIndexOf(".")) & " " & Format(Date.Now, "dd-MM-yyyy HH-mm") & ".BAK"
-            My.Computer.FileSystem.CopyFile(AppInit.ChannelFilePath, tempFileName, True)
-        End If
-
-        AppInit.ChannelsFileHD.DateTime = Format(Date.Now, "yyyy/MM/dd HH:mm:ss")
-        ' File layout: a header line, Row2, then three lines (MC1, MC2, MC3) for each channel in
-        ' list order, then RowEnd.
-        outputData.Add(AppInit.ChannelsFileHD.Title & "," & AppInit.ChannelsFileHD.Type & "," & AppInit.ChannelsFileHD.Device & "," & AppInit.ChannelsFileHD.Firmware & "," & AppInit.ChannelsFileHD.DateTime)
-        outputData.Add(AppInit.ChannelsFileHD.Row2)
+        ' Three lines (MC1, MC2, MC3) for each channel in list order, between the header, Row2
+        ' and RowEnd that WriteFileWithBackup adds.
 
         For i = 0 To AppInit.Channels.Count - 1
 
@@ -403,12 +391,9 @@ Public Class FrmChannels
 
         Next
 
-        'End of record
-        outputData.Add(AppInit.ChannelsFileHD.RowEnd)
-
         ' The file is rewritten in full from AppInit.Channels, not from the grid. Edits reach the
         ' file only through the handlers that update Channels.
-        File.WriteAllText(AppInit.ChannelFilePath, String.Join(vbCrLf, outputData) & vbCrLf)
+        WriteFileWithBackup(AppInit.ChannelFilePath, AppInit.ChannelsFileHD, outputData)
     End Sub
 
     Private Sub TsbSaveFile_Click(sender As Object, e As EventArgs) Handles tsbSaveFile.Click

@@ -83,16 +83,6 @@ Public Class frmMemoryBanksEditor
     Private Sub WriteFileChannels()
         Dim OutFileLines As New List(Of String)
         Dim OutString As String
-        If My.Computer.FileSystem.FileExists(ChannelFilePath) = True Then
-            ' The path needs a dot, or Substring throws. Saving twice in the same minute
-            ' overwrites that minute's backup.
-            Dim BackUpFile As String = ChannelFilePath.Substring(0, ChannelFilePath.LastIndexOf(".")) & " " & Format(Date.Now, "dd-MM-yyyy HH-mm") & ".BAK"
-            My.Computer.FileSystem.CopyFile(ChannelFilePath, BackUpFile, True)
-        End If
-
-        ChannelsFileHD.DateTime = Format(Date.Now, "yyyy/MM/dd HH:mm:ss")
-        OutFileLines.Add(ChannelsFileHD.Title & "," & ChannelsFileHD.Type & "," & ChannelsFileHD.Device & "," & ChannelsFileHD.Firmware & "," & ChannelsFileHD.DateTime)
-        OutFileLines.Add(ChannelsFileHD.Row2)
 
         For n = 0 To Channels.Count - 1
             ' Each channel is written as three lines, with fields in this fixed order.
@@ -124,9 +114,7 @@ Public Class frmMemoryBanksEditor
             OutFileLines.Add(OutString)
         Next
 
-        OutFileLines.Add(ChannelsFileHD.RowEnd)
-
-        File.WriteAllText(ChannelFilePath, String.Join(vbCrLf, OutFileLines) & vbCrLf)
+        WriteFileWithBackup(ChannelFilePath, ChannelsFileHD, OutFileLines)
 
     End Sub
     Private Sub TsbSaveFile_Click(sender As Object, e As EventArgs) Handles tsbSaveFile.Click
